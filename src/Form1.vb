@@ -4,6 +4,7 @@ Public Class Form1
     Public Declare Function GetAsyncKeyState Lib "user32.dll" (ByVal vKey As Integer) As Short
 
     Dim theLink As String
+    Dim leftDown As Boolean
     'Window Draggable
     Dim drag As Boolean
     Dim mousex As Integer
@@ -58,9 +59,11 @@ Public Class Form1
     End Sub
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         ' GetAsyncKeyState(1) reads the left mouse button system-wide, so a click opens the
-        ' hovered news link even though Awesomium never reports it. Only absolute http or https
-        ' links are passed on.
-        If GetAsyncKeyState(1) Then
+        ' hovered news link even though Awesomium never reports it. A held button opens it only
+        ' once. Only absolute http or https links are passed on.
+        Dim wasDown As Boolean = leftDown
+        leftDown = GetAsyncKeyState(1) <> 0
+        If leftDown And Not wasDown Then
             If theLink = "" Then
             Else
                 Dim target As Uri = Nothing
@@ -83,10 +86,10 @@ Public Class Form1
         If My.Settings.filename = "null" Then
             ofd.ShowDialog()
         Else
-            ' If Shell fails, Resume Next still lets the form close.
+            ' If Shell fails, the form stays open and shows the error.
             On Error Resume Next
             Shell(My.Settings.filename)
-            Me.Close()
+            If Err.Number = 0 Then Me.Close() Else MsgBox(Err.Description, 16, "Grand Theft Auto V")
         End If
     End Sub
     Private Sub ofd_FileOk(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles ofd.FileOk
@@ -115,22 +118,24 @@ Public Class Form1
     'Enable / Disable Mods functions
     Private Sub offMods()
         Try
-            ' The new name must be a bare file name, not a path. A failed rename, such as a
-            ' missing file, skips the renames after it and is silently discarded.
-            My.Computer.FileSystem.RenameFile(My.Application.Info.DirectoryPath & "\ScriptHookV.dll", "ScriptHookV.disabled")
-            My.Computer.FileSystem.RenameFile(My.Application.Info.DirectoryPath & "\ScriptHookVDotNet.dll", "ScriptHookVDotNet.disabled")
-            My.Computer.FileSystem.RenameFile(My.Application.Info.DirectoryPath & "\dinput8.dll", "dinput8.disabled")
+            ' The new name must be a bare file name, not a path. A missing file is passed over; any
+            ' other failed rename skips the renames after it and is shown.
+            If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\ScriptHookV.dll") Then My.Computer.FileSystem.RenameFile(My.Application.Info.DirectoryPath & "\ScriptHookV.dll", "ScriptHookV.disabled")
+            If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\ScriptHookVDotNet.dll") Then My.Computer.FileSystem.RenameFile(My.Application.Info.DirectoryPath & "\ScriptHookVDotNet.dll", "ScriptHookVDotNet.disabled")
+            If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\dinput8.dll") Then My.Computer.FileSystem.RenameFile(My.Application.Info.DirectoryPath & "\dinput8.dll", "dinput8.disabled")
 
         Catch ex As Exception
+            MsgBox(ex.Message, 16, "Grand Theft Auto V")
         End Try
     End Sub
     Private Sub onMods()
         Try
-            My.Computer.FileSystem.RenameFile(My.Application.Info.DirectoryPath & "\ScriptHookV.disabled", "ScriptHookV.dll")
-            My.Computer.FileSystem.RenameFile(My.Application.Info.DirectoryPath & "\ScriptHookVDotNet.disabled", "ScriptHookVDotNet.dll")
-            My.Computer.FileSystem.RenameFile(My.Application.Info.DirectoryPath & "\dinput8.disabled", "dinput8.dll")
+            If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\ScriptHookV.disabled") Then My.Computer.FileSystem.RenameFile(My.Application.Info.DirectoryPath & "\ScriptHookV.disabled", "ScriptHookV.dll")
+            If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\ScriptHookVDotNet.disabled") Then My.Computer.FileSystem.RenameFile(My.Application.Info.DirectoryPath & "\ScriptHookVDotNet.disabled", "ScriptHookVDotNet.dll")
+            If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\dinput8.disabled") Then My.Computer.FileSystem.RenameFile(My.Application.Info.DirectoryPath & "\dinput8.disabled", "dinput8.dll")
 
         Catch ex As Exception
+            MsgBox(ex.Message, 16, "Grand Theft Auto V")
         End Try
     End Sub
 End Class

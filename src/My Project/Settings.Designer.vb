@@ -29,6 +29,13 @@ Namespace My
                 Me("filename") = value
             End Set
         End Property
+
+        'Mono saves a setting that still holds its default as an empty value, so each one is set before saving
+        Private Sub MySettings_SettingsSaving(sender As Object, e As Global.System.ComponentModel.CancelEventArgs) Handles Me.SettingsSaving
+            For Each value As Global.System.Configuration.SettingsPropertyValue In PropertyValues
+                value.PropertyValue = value.PropertyValue
+            Next
+        End Sub
     End Class
 
     <Global.Microsoft.VisualBasic.HideModuleNameAttribute()> _

@@ -9,10 +9,12 @@ Public Class LauncherTests
     Private ReadOnly folder As String = Path.GetDirectoryName(GetType(Form1).Assembly.Location)
     Private form As Form1
 
+    ' Each test starts as a new user, with no saved settings.
     Public Sub New()
-        settings.mods = False
-        settings.filename = "null"
-        settings.Save()
+        For Each saved As String In Directory.GetFiles(folder, "user.config", SearchOption.AllDirectories)
+            File.Delete(saved)
+        Next
+        settings.Reload()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -108,20 +110,22 @@ Public Class LauncherTests
         Cursor.Position = New Point(0, 0)
         Assert.True(WaitFor(Function() TheLink = ""))
 
-        ' Button up: nothing opens. Button down: only absolute http or https links open, and on
-        ' this Mono opening one throws, so each tick below must pass without an exception.
-        Dim tick As MethodInfo = GetType(Form1).GetMethod("Timer1_Tick", Hidden)
+        ' Button up: nothing opens. A press opens the link once, however long it is held, and only
+        ' an absolute http or https link; on this Mono opening one throws.
+        Dim tick As Action = Sub() GetType(Form1).GetMethod("Timer1_Tick", Hidden).Invoke(form, New Object() {Nothing, EventArgs.Empty})
         TheLink = "http://news.example/other.html"
-        tick.Invoke(form, New Object() {Nothing, EventArgs.Empty})
-        Process.Start("xdotool", "mousedown 1").WaitForExit()
-        Try
-            For Each link As String In {"", "news.html", "ftp://news.example/file"}
-                TheLink = link
-                tick.Invoke(form, New Object() {Nothing, EventArgs.Empty})
-            Next
-        Finally
-            Process.Start("xdotool", "mouseup 1").WaitForExit()
-        End Try
+        tick()
+        For Each link As String In {"", "news.html", "ftp://news.example/file", "http://news.example/other.html"}
+            TheLink = link
+            Process.Start("xdotool", "mousedown 1").WaitForExit()
+            Try
+                If link.StartsWith("http") Then Assert.Throws(Of TargetInvocationException)(tick) Else tick()
+                tick()
+            Finally
+                Process.Start("xdotool", "mouseup 1").WaitForExit()
+            End Try
+            tick()
+        Next
     End Sub
 
     <Fact>
@@ -179,6 +183,7 @@ Public Class LauncherTests
         Send(form.togMods, "OnClick", EventArgs.Empty)
         settings.Reload()
         Assert.True(settings.mods)
+        Assert.Equal("null", settings.filename)
         Assert.All(names, Sub(name) Assert.True(File.Exists(Path.Combine(folder, name & ".dll"))))
 
         form.togMods.Checked = False
@@ -186,10 +191,12 @@ Public Class LauncherTests
         Assert.False(settings.mods)
         Assert.All(names, Sub(name) Assert.True(File.Exists(Path.Combine(folder, name & ".disabled"))))
 
-        ' A missing file is passed over without an error.
-        File.Delete(Path.Combine(folder, "dinput8.disabled"))
+        ' A missing file, such as the .NET hook, is passed over without an error and the others
+        ' are still renamed.
+        File.Delete(Path.Combine(folder, "ScriptHookVDotNet.disabled"))
         form.togMods.Checked = True
-        Assert.True(File.Exists(Path.Combine(folder, "ScriptHookV.dll")))
-        Assert.True(settings.mods)
+        Assert.All({"ScriptHookV", "dinput8"}, Sub(name) Assert.True(File.Exists(Path.Combine(folder, name & ".dll"))))
+        form.togMods.Checked = False
+        Assert.All({"ScriptHookV", "dinput8"}, Sub(name) Assert.True(File.Exists(Path.Combine(folder, name & ".disabled"))))
     End Sub
 End Class
