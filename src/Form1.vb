@@ -31,7 +31,7 @@ Public Class Form1
     End Sub
 
     'btnClose
-    Private Sub PictureBox3_Click(sender As Object, e As EventArgs) Handles btnClose.Click
+    Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
         On Error Resume Next
         Me.Close()
     End Sub
