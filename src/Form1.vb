@@ -58,11 +58,11 @@ Public Class Form1
         End If
     End Sub
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
-        ' GetAsyncKeyState(1) reads the left mouse button system-wide, so a click opens the
-        ' hovered news link even though Awesomium never reports it. A held button opens it only
+        ' GetAsyncKeyState(Keys.LButton) reads the left mouse button system-wide, so a click opens
+        ' the hovered news link even though Awesomium never reports it. A held button opens it only
         ' once. Only absolute http or https links are passed on.
         Dim wasDown As Boolean = leftDown
-        leftDown = GetAsyncKeyState(1) <> 0
+        leftDown = GetAsyncKeyState(Keys.LButton) <> 0
         If leftDown And Not wasDown Then
             If theLink = "" Then
             Else
@@ -89,14 +89,14 @@ Public Class Form1
             ' If Shell fails, the form stays open and shows the error.
             On Error Resume Next
             Shell(My.Settings.filename)
-            If Err.Number = 0 Then Me.Close() Else MsgBox(Err.Description, 16, "Grand Theft Auto V")
+            If Err.Number = 0 Then Me.Close() Else MsgBox(Err.Description, MsgBoxStyle.Critical, "Grand Theft Auto V")
         End If
     End Sub
     Private Sub ofd_FileOk(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles ofd.FileOk
         ' FileOk fires only when the user confirms, so cancelling keeps the old path.
         My.Settings.filename = ofd.FileName
         My.Settings.Save()
-        MsgBox("You have selected " & My.Settings.filename & ".", 64, "Grand Theft Auto V")
+        MsgBox("You have selected " & My.Settings.filename & ".", MsgBoxStyle.Information, "Grand Theft Auto V")
     End Sub
     Private Sub ResetToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ResetToolStripMenuItem.Click
         ofd.ShowDialog()
@@ -125,7 +125,7 @@ Public Class Form1
             If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\dinput8.dll") Then My.Computer.FileSystem.RenameFile(My.Application.Info.DirectoryPath & "\dinput8.dll", "dinput8.disabled")
 
         Catch ex As Exception
-            MsgBox(ex.Message, 16, "Grand Theft Auto V")
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Grand Theft Auto V")
         End Try
     End Sub
     Private Sub onMods()
@@ -135,7 +135,7 @@ Public Class Form1
             If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\dinput8.disabled") Then My.Computer.FileSystem.RenameFile(My.Application.Info.DirectoryPath & "\dinput8.disabled", "dinput8.dll")
 
         Catch ex As Exception
-            MsgBox(ex.Message, 16, "Grand Theft Auto V")
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Grand Theft Auto V")
         End Try
     End Sub
 End Class
